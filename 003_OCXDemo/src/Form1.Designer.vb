@@ -34,7 +34,7 @@ Partial Class Form1
         Me.AxCmCaptureOcx1.Enabled = True
         Me.AxCmCaptureOcx1.Location = New System.Drawing.Point(13, 13)
         Me.AxCmCaptureOcx1.Name = "AxCmCaptureOcx1"
-        Me.AxCmCaptureOcx1.OcxState = CType(resources.GetObject("AxCmCaptureOcx1.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.AxCmCaptureOcx1.OcxState = resources.GetObject("AxCmCaptureOcx1.OcxState")
         Me.AxCmCaptureOcx1.Size = New System.Drawing.Size(280, 188)
         Me.AxCmCaptureOcx1.TabIndex = 0
         '
