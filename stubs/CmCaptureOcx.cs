@@ -220,7 +220,7 @@ namespace CmCaptureOcxLib
 
         public int PreviewFile(string filePath)
         {
-            if (!File.Exists(filePath))
+            if (!Exists(filePath))
             {
                 return Error;
             }
@@ -250,11 +250,11 @@ namespace CmCaptureOcxLib
 
         public int DeleteFile(string filePath)
         {
-            if (!File.Exists(filePath))
+            if (!Exists(filePath))
             {
                 return Error;
             }
-            File.Delete(filePath);
+            Delete(filePath);
             return 0;
         }
 
@@ -273,7 +273,7 @@ namespace CmCaptureOcxLib
             }
             if (bFileDelete == 1)
             {
-                File.Delete(filePath);
+                Delete(filePath);
             }
             return 0;
         }
@@ -300,7 +300,9 @@ namespace CmCaptureOcxLib
             {
                 return Error;
             }
-            File.WriteAllBytes(path, Encode());
+            // Doubled separators count as one, as the Windows file API reads them (OCXDemo's
+            // D:\\123.bmp); MONO_IOMAP would keep them in the file's name.
+            File.WriteAllBytes(path.Replace(@"\\", @"\"), Encode());
             return 0;
         }
 
@@ -310,7 +312,7 @@ namespace CmCaptureOcxLib
         private int CaptureInto(string folder)
         {
             string path;
-            for (int n = series.Count; File.Exists(path = folder + "Ser" + n + Extensions[fileType]); n++)
+            for (int n = series.Count; Exists(path = folder + "Ser" + n + Extensions[fileType]); n++)
             {
             }
             int nRet = WriteFrame(path);
@@ -320,6 +322,26 @@ namespace CmCaptureOcxLib
                 Raise(s => s.GetImageFileName(path));
             }
             return nRet;
+        }
+
+        // MONO_IOMAP maps the demos' Windows paths for streams alone, so files are found and
+        // deleted through streams.
+        private static bool Exists(string path)
+        {
+            try
+            {
+                File.OpenRead(path).Dispose();
+                return true;
+            }
+            catch (IOException)
+            {
+                return false;
+            }
+        }
+
+        private static void Delete(string path)
+        {
+            new FileStream(path, FileMode.Open, FileAccess.Read, FileShare.ReadWrite | FileShare.Delete, 1, FileOptions.DeleteOnClose).Dispose();
         }
 
         private byte[] Encode()
