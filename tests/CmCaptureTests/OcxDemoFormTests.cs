@@ -145,10 +145,13 @@ namespace CmCaptureTests
             Assert.Single(Directory.GetFiles(Ui.Img));
 
             Ui.Click(form, "chkCountDownShootContinue");
-            Ui.Wait(2500);
+            for (DateTime end = DateTime.Now.AddSeconds(10); Directory.GetFiles(Ui.Img).Length < 3 && DateTime.Now < end;)
+            {
+                Ui.Wait(100);
+            }
             Ui.Click(form, "btnVideoOff");
             string[] files = Directory.GetFiles(Ui.Img);
-            Assert.InRange(files.Length, 3, 4);
+            Assert.Equal(3, files.Length);
 
             string[] messages = Ui.Messages(() => Ui.Click(form, "chkGetPictue")).ToArray();
             Assert.Equal(files.Length, messages.Length);

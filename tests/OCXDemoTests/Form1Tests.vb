@@ -29,6 +29,9 @@ Public Class Form1Tests
         CmCaptureOcx.Authorized = True
 
         ClickButton("ButtonOpenVideo")
+        Dim camera As CmCaptureOcx = form.Controls.Find("AxCmCaptureOcx1", True)(0).Controls(0)
+        Assert.Equal(New Size(640, 480), camera.BackgroundImage.Size)
+        Assert.Equal(1, camera.Settings("AutoCrop"))
         ClickButton("ButtonCapture")
 
         Using image As New Bitmap(New MemoryStream(File.ReadAllBytes(Photo)))
