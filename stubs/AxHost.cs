@@ -95,19 +95,17 @@ namespace System.Windows.Forms
         [AttributeUsage(AttributeTargets.Class, Inherited = false)]
         public sealed class ClsidAttribute : Attribute
         {
+            /// <summary>
+            /// The host takes its CLSID from its constructor; the attribute only marks it.
+            /// </summary>
             public ClsidAttribute(string clsid)
             {
-                Value = clsid;
             }
-
-            public string Value { get; }
         }
 
         public enum ActiveXInvokeKind
         {
-            MethodInvoke,
-            PropertyGet,
-            PropertySet
+            MethodInvoke
         }
 
         public class InvalidActiveXStateException : Exception

@@ -2,6 +2,7 @@ extern alias stubs;
 
 using System;
 using System.Collections.Generic;
+using System.Reflection;
 using System.Windows.Forms;
 using AxCmCaptureOcxLib;
 using Xunit;
@@ -35,6 +36,12 @@ namespace CmCaptureTests
                 Ui.Click(form, "chkAutoShootContinue");
                 Assert.Equal(2, names.Count);
                 Assert.Equal(1, finished);
+
+                int[] point = null;
+                wrapper.GetRButtonDownPoint += (sender, e) => point = new[] { e.pX, e.pY };
+                typeof(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic | BindingFlags.Instance)
+                    .Invoke(Ui.Camera(form), new object[] { new MouseEventArgs(MouseButtons.Right, 1, 5, 7, 0) });
+                Assert.Equal(new[] { 5, 7 }, point);
             }
         }
     }
