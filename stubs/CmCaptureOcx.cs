@@ -178,8 +178,12 @@ namespace CmCaptureOcxLib
 
         public int SeriesCapture(int bSerCap, string filePath)
         {
-            int nRet = bSerCap == 1 ? CaptureInto(filePath) : 0;
-            if (bSerCap == 1 && nRet == 0)
+            if (bSerCap != 1)
+            {
+                return 0;
+            }
+            int nRet = CaptureInto(filePath);
+            if (nRet == 0)
             {
                 Raise(s => s.FinishSeriesCapture());
             }
@@ -220,14 +224,17 @@ namespace CmCaptureOcxLib
 
         public int PreviewFile(string filePath)
         {
-            if (!Exists(filePath))
+            try
+            {
+                using (FileStream stream = File.OpenRead(filePath))
+                using (Image image = Image.FromStream(stream))
+                {
+                    preview = new Bitmap(image);
+                }
+            }
+            catch (IOException)
             {
                 return Error;
-            }
-            using (FileStream stream = File.OpenRead(filePath))
-            using (Image image = Image.FromStream(stream))
-            {
-                preview = new Bitmap(image);
             }
             zoom = 1;
             ShowPreview();
@@ -368,7 +375,11 @@ namespace CmCaptureOcxLib
             {
                 level = level < 128 ? 0 : 255;
             }
-            Bitmap frame = rotation % 2 == 1 ? new Bitmap(size[1], size[0], PixelFormat.Format24bppRgb) : new Bitmap(size[0], size[1], PixelFormat.Format24bppRgb);
+            if (rotation % 2 == 1)
+            {
+                Array.Reverse(size);
+            }
+            Bitmap frame = new Bitmap(size[0], size[1], PixelFormat.Format24bppRgb);
             using (Graphics g = Graphics.FromImage(frame))
             {
                 g.Clear(Color.FromArgb(level, level, level));
