@@ -232,7 +232,7 @@ namespace CmCaptureOcxLib
                     preview = new Bitmap(image);
                 }
             }
-            catch (IOException)
+            catch (Exception)
             {
                 return Error;
             }

@@ -17,8 +17,8 @@ namespace OcxDemoForm
         /// </summary>
         private int rotateState;
         /// <summary>
-        /// Gives each single photo a file name and restarts at 0 on every launch, so names repeat
-        /// across runs.
+        /// Gives each single photo a file name. It restarts at 0 on every launch, and numbers whose
+        /// file is already in the folder are skipped.
         /// </summary>
         private int picIndex;
         private string filePath = string.Empty;
@@ -187,8 +187,7 @@ namespace OcxDemoForm
         private void btnVideoOn_Click(object sender, EventArgs e)
         {
             axCmCaptureOcx1.Initial();
-            // Always starts device 1, whatever cmbEquipmentSel shows.
-            axCmCaptureOcx1.StartRun(1);
+            axCmCaptureOcx1.StartRun(devIndex);
 
             cmbResolutionSel.Items.Clear();
             String temp = String.Empty;
@@ -301,7 +300,10 @@ namespace OcxDemoForm
 
             // With picIndex 0 and JPG selected, this gives D:\Img\0.jpg. A null SelectedItem would
             // throw, so Load must have selected an item first.
-            strImgName = filePath + this.picIndex + "." + cmbImageFormatStore.SelectedItem.ToString().Trim().ToLower();
+            while (File.Exists(strImgName = filePath + this.picIndex + "." + cmbImageFormatStore.SelectedItem.ToString().Trim().ToLower()))
+            {
+                picIndex++;
+            }
             axCmCaptureOcx1.CaptureImage(strImgName);
             picIndex++;
         }
@@ -386,6 +388,10 @@ namespace OcxDemoForm
             if (!string.IsNullOrEmpty(urlAddress))
             {
                 int nRet = axCmCaptureOcx1.UpdataFile(urlAddress, strImgName, 1);
+                if (nRet < 0)
+                {
+                    MessageBox.Show("Upload Failed!");
+                }
             }
 
         }
@@ -403,15 +409,13 @@ namespace OcxDemoForm
 
         private void chkExposureIntelligence_CheckedChanged(object sender, EventArgs e)
         {
-            // Checked sends 0 and unchecked sends 1, the reverse of the other checkbox handlers
-            // here.
             if (chkExposureIntelligence.Checked == true)
             {
-                axCmCaptureOcx1.OpenAutomaticExposure(0);
+                axCmCaptureOcx1.OpenAutomaticExposure(1);
             }
             else
             {
-                axCmCaptureOcx1.OpenAutomaticExposure(1);
+                axCmCaptureOcx1.OpenAutomaticExposure(0);
             }
         }
 
@@ -433,8 +437,7 @@ namespace OcxDemoForm
 
         private void btnGetSNCode_Click(object sender, EventArgs e)
         {
-            // Always asks for device 0, not the selected devIndex.
-            MessageBox.Show(axCmCaptureOcx1.GetDevSN(0));
+            MessageBox.Show(axCmCaptureOcx1.GetDevSN(devIndex));
         }
 
         private void btnGetBarCode_Click(object sender, EventArgs e)

@@ -56,8 +56,8 @@ namespace CmCaptureTests
             Ui.Click(form, "btnTakePhoto");
             using (Bitmap photo = Ui.Photo("1.bmp"))
             {
-                // Video on always starts device B.
-                Assert.Equal(new Size(320, 240), photo.Size);
+                // Video on starts the chosen device A again.
+                Assert.Equal(new Size(640, 480), photo.Size);
             }
         }
 
@@ -101,9 +101,9 @@ namespace CmCaptureTests
             Assert.Equal(-5, setting("SetExposure"));
 
             Ui.Find<CheckBox>(form, "chkExposureIntelligence").Checked = true;
-            Assert.Equal(0, setting("OpenAutomaticExposure"));
-            Ui.Find<CheckBox>(form, "chkExposureIntelligence").Checked = false;
             Assert.Equal(1, setting("OpenAutomaticExposure"));
+            Ui.Find<CheckBox>(form, "chkExposureIntelligence").Checked = false;
+            Assert.Equal(0, setting("OpenAutomaticExposure"));
 
             Ui.Find<CheckBox>(form, "chkAutoCut").Checked = true;
             Assert.Equal(1, setting("AutoCrop"));
@@ -120,6 +120,8 @@ namespace CmCaptureTests
         [Fact]
         public void PhotosAreNumberedPreviewedZoomedAndDeleted()
         {
+            // Before the first photo there is nothing to preview.
+            Ui.Click(form, "btnPreView");
             Ui.Click(form, "btnTakePhoto");
             Ui.Find<ComboBox>(form, "cmbResolutionSel").SelectedIndex = 1;
             Ui.Click(form, "btnTakePhoto");
@@ -215,7 +217,8 @@ namespace CmCaptureTests
         [Fact]
         public void SnBarcodeAndHandleShowTheControlsAnswers()
         {
-            Assert.Equal(new[] { "DCA-0001" }, Ui.Messages(() => Ui.Click(form, "btnGetSNCode")));
+            Ui.Find<ComboBox>(form, "cmbEquipmentSel").SelectedIndex = 1;
+            Assert.Equal(new[] { "DCB-0002" }, Ui.Messages(() => Ui.Click(form, "btnGetSNCode")));
             Assert.Equal(new[] { "" }, Ui.Messages(() => Ui.Click(form, "btnGetBarCode")));
             Assert.Equal(new[] { "Hwnd: " + Ui.Camera(form).Handle.ToInt32() }, Ui.Messages(() => Ui.Click(form, "btnGetHandle")));
         }
