@@ -287,7 +287,7 @@ namespace CmCaptureOcxLib
 
         public int StartVideo(string videoPath, int bAudio)
         {
-            if (running < 0)
+            if (running < 0 || video != null)
             {
                 return Error;
             }

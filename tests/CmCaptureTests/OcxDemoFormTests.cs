@@ -209,6 +209,8 @@ namespace CmCaptureTests
         public void RecordingMakesTheVideoFile()
         {
             Ui.Click(form, "btnTakeVideoStart");
+            // A second start while recording is refused.
+            Ui.Click(form, "btnTakeVideoStart");
             Ui.Click(form, "btnTakeVideoStop");
 
             Assert.True(File.Exists(Ui.Img + "testVideo.avi"));
