@@ -12,9 +12,9 @@ namespace CmCaptureOcxLib
 			{
 				if (this.m_ConnectionPoint != null)
 				{
-					foreach (_DCmCaptureOcxEvents_SinkHelper helper1 in this.m_aEventSinkHelpers)
+					foreach (_DCmCaptureOcxEvents_SinkHelper helper in this.m_aEventSinkHelpers)
 					{
-						this.m_ConnectionPoint.Unadvise(helper1.m_dwCookie);
+						this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
 					}
 					System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
 					this.m_ConnectionPoint = null;

@@ -24,12 +24,12 @@ namespace CmCaptureOcxLib
 			// Runs on the first subscription, not in the constructor, so no connection point is
 			// looked up until a handler is added. If FindConnectionPoint throws, m_ConnectionPoint
 			// stays null and the next add tries again.
-			System.Runtime.InteropServices.ComTypes.IConnectionPoint point1 = null;
+			System.Runtime.InteropServices.ComTypes.IConnectionPoint connectionPoint = null;
 			// The events interface ID used to find the connection point. It must match an ID the
 			// control exposes, or FindConnectionPoint fails.
-			System.Guid guid1 = new System.Guid(new byte[] { 0x8f, 0xf6, 0x55, 0xb0, 15, 0x7f, 0x89, 0x4c, 0x92, 0x16, 0x74, 0x69, 0x54, 0xeb, 0xdf, 0xc7 });
-			this.m_ConnectionPointContainer.FindConnectionPoint(ref guid1, out point1);
-			this.m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint) point1;
+			System.Guid eventsGuid = typeof(_DCmCaptureOcxEvents).GUID;
+			this.m_ConnectionPointContainer.FindConnectionPoint(ref eventsGuid, out connectionPoint);
+			this.m_ConnectionPoint = connectionPoint;
 			// A new list each time, so no helper from before the connection point was released
 			// carries over.
 			this.m_aEventSinkHelpers = new System.Collections.ArrayList();
@@ -43,7 +43,7 @@ namespace CmCaptureOcxLib
 		{
 			add
 			{
-				_DCmCaptureOcxEvents_SinkHelper helper1;
+				_DCmCaptureOcxEvents_SinkHelper helper;
 				// All adds and removes of every event lock the same object, so Init, the list and
 				// the connection point change under one lock.
 				lock (this)
@@ -52,46 +52,46 @@ namespace CmCaptureOcxLib
 					{
 						this.Init();
 					}
-					helper1 = new _DCmCaptureOcxEvents_SinkHelper();
-					int num1 = 0;
+					helper = new _DCmCaptureOcxEvents_SinkHelper();
+					int cookie = 0;
 					// Advise runs before the helper is stored. If it throws, the list is left
 					// unchanged and no cookie is kept.
-					this.m_ConnectionPoint.Advise(helper1, out num1);
-					helper1.m_dwCookie = num1;
-					helper1.m_GetImageFileNameDelegate = value;
-					this.m_aEventSinkHelpers.Add(helper1);
+					this.m_ConnectionPoint.Advise(helper, out cookie);
+					helper.m_dwCookie = cookie;
+					helper.m_GetImageFileNameDelegate = value;
+					this.m_aEventSinkHelpers.Add(helper);
 				}
 			}
 			remove
 			{
-				int num1;
-				_DCmCaptureOcxEvents_SinkHelper helper1;
+				int count;
+				_DCmCaptureOcxEvents_SinkHelper helper;
 				lock (this)
 				{
 					// Removing when nothing is subscribed, or removing a handler that was never
 					// added, does nothing.
 					if (this.m_aEventSinkHelpers != null)
 					{
-						num1 = this.m_aEventSinkHelpers.Count;
-						int num2 = 0;
-						while (num2 < num1)
+						count = this.m_aEventSinkHelpers.Count;
+						int index = 0;
+						while (index < count)
 						{
-							helper1 = (_DCmCaptureOcxEvents_SinkHelper) this.m_aEventSinkHelpers[num2];
+							helper = (_DCmCaptureOcxEvents_SinkHelper) this.m_aEventSinkHelpers[index];
 							// Delegate equality, not reference identity, selects the helper, and
 							// only the first match is removed. A handler added twice needs two
 							// removes.
-							if ((helper1.m_GetImageFileNameDelegate != null) && helper1.m_GetImageFileNameDelegate.Equals(value))
+							if ((helper.m_GetImageFileNameDelegate != null) && helper.m_GetImageFileNameDelegate.Equals(value))
 							{
 								// The helper leaves the list before Unadvise, so if Unadvise
 								// throws, it is no longer tracked here.
-								this.m_aEventSinkHelpers.RemoveAt(num2);
-								this.m_ConnectionPoint.Unadvise(helper1.m_dwCookie);
-								// num1 is the count taken before RemoveAt, so a value of 1 means
+								this.m_aEventSinkHelpers.RemoveAt(index);
+								this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+								// count is taken before RemoveAt, so a value of 1 means
 								// the list is now empty. For example, one handler subscribed gives
 								// a count of 1, then 0 after removal, and the connection point is
 								// released. The list holds helpers for all eight events, so the
 								// release happens only when no handler of any event remains.
-								if (num1 <= 1)
+								if (count <= 1)
 								{
 									System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
 									// Both fields become null together, so the next add runs Init
@@ -101,7 +101,7 @@ namespace CmCaptureOcxLib
 								}
 								break;
 							}
-							num2++;
+							index++;
 						}
 					}
 				}
@@ -116,39 +116,39 @@ namespace CmCaptureOcxLib
 		{
 			add
 			{
-				_DCmCaptureOcxEvents_SinkHelper helper1;
+				_DCmCaptureOcxEvents_SinkHelper helper;
 				lock (this)
 				{
 					if (this.m_ConnectionPoint == null)
 					{
 						this.Init();
 					}
-					helper1 = new _DCmCaptureOcxEvents_SinkHelper();
-					int num1 = 0;
-					this.m_ConnectionPoint.Advise(helper1, out num1);
-					helper1.m_dwCookie = num1;
-					helper1.m_FinishSeriesCaptureDelegate = value;
-					this.m_aEventSinkHelpers.Add(helper1);
+					helper = new _DCmCaptureOcxEvents_SinkHelper();
+					int cookie = 0;
+					this.m_ConnectionPoint.Advise(helper, out cookie);
+					helper.m_dwCookie = cookie;
+					helper.m_FinishSeriesCaptureDelegate = value;
+					this.m_aEventSinkHelpers.Add(helper);
 				}
 			}
 			remove
 			{
-				int num1;
-				_DCmCaptureOcxEvents_SinkHelper helper1;
+				int count;
+				_DCmCaptureOcxEvents_SinkHelper helper;
 				lock (this)
 				{
 					if (this.m_aEventSinkHelpers != null)
 					{
-						num1 = this.m_aEventSinkHelpers.Count;
-						int num2 = 0;
-						while (num2 < num1)
+						count = this.m_aEventSinkHelpers.Count;
+						int index = 0;
+						while (index < count)
 						{
-							helper1 = (_DCmCaptureOcxEvents_SinkHelper) this.m_aEventSinkHelpers[num2];
-							if ((helper1.m_FinishSeriesCaptureDelegate != null) && helper1.m_FinishSeriesCaptureDelegate.Equals(value))
+							helper = (_DCmCaptureOcxEvents_SinkHelper) this.m_aEventSinkHelpers[index];
+							if ((helper.m_FinishSeriesCaptureDelegate != null) && helper.m_FinishSeriesCaptureDelegate.Equals(value))
 							{
-								this.m_aEventSinkHelpers.RemoveAt(num2);
-								this.m_ConnectionPoint.Unadvise(helper1.m_dwCookie);
-								if (num1 <= 1)
+								this.m_aEventSinkHelpers.RemoveAt(index);
+								this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+								if (count <= 1)
 								{
 									System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
 									this.m_ConnectionPoint = null;
@@ -156,7 +156,7 @@ namespace CmCaptureOcxLib
 								}
 								break;
 							}
-							num2++;
+							index++;
 						}
 					}
 				}
@@ -167,39 +167,39 @@ namespace CmCaptureOcxLib
 		{
 			add
 			{
-				_DCmCaptureOcxEvents_SinkHelper helper1;
+				_DCmCaptureOcxEvents_SinkHelper helper;
 				lock (this)
 				{
 					if (this.m_ConnectionPoint == null)
 					{
 						this.Init();
 					}
-					helper1 = new _DCmCaptureOcxEvents_SinkHelper();
-					int num1 = 0;
-					this.m_ConnectionPoint.Advise(helper1, out num1);
-					helper1.m_dwCookie = num1;
-					helper1.m_GetRButtonDownPointDelegate = value;
-					this.m_aEventSinkHelpers.Add(helper1);
+					helper = new _DCmCaptureOcxEvents_SinkHelper();
+					int cookie = 0;
+					this.m_ConnectionPoint.Advise(helper, out cookie);
+					helper.m_dwCookie = cookie;
+					helper.m_GetRButtonDownPointDelegate = value;
+					this.m_aEventSinkHelpers.Add(helper);
 				}
 			}
 			remove
 			{
-				int num1;
-				_DCmCaptureOcxEvents_SinkHelper helper1;
+				int count;
+				_DCmCaptureOcxEvents_SinkHelper helper;
 				lock (this)
 				{
 					if (this.m_aEventSinkHelpers != null)
 					{
-						num1 = this.m_aEventSinkHelpers.Count;
-						int num2 = 0;
-						while (num2 < num1)
+						count = this.m_aEventSinkHelpers.Count;
+						int index = 0;
+						while (index < count)
 						{
-							helper1 = (_DCmCaptureOcxEvents_SinkHelper) this.m_aEventSinkHelpers[num2];
-							if ((helper1.m_GetRButtonDownPointDelegate != null) && helper1.m_GetRButtonDownPointDelegate.Equals(value))
+							helper = (_DCmCaptureOcxEvents_SinkHelper) this.m_aEventSinkHelpers[index];
+							if ((helper.m_GetRButtonDownPointDelegate != null) && helper.m_GetRButtonDownPointDelegate.Equals(value))
 							{
-								this.m_aEventSinkHelpers.RemoveAt(num2);
-								this.m_ConnectionPoint.Unadvise(helper1.m_dwCookie);
-								if (num1 <= 1)
+								this.m_aEventSinkHelpers.RemoveAt(index);
+								this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+								if (count <= 1)
 								{
 									System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
 									this.m_ConnectionPoint = null;
@@ -207,7 +207,7 @@ namespace CmCaptureOcxLib
 								}
 								break;
 							}
-							num2++;
+							index++;
 						}
 					}
 				}
@@ -218,39 +218,39 @@ namespace CmCaptureOcxLib
 		{
 			add
 			{
-				_DCmCaptureOcxEvents_SinkHelper helper1;
+				_DCmCaptureOcxEvents_SinkHelper helper;
 				lock (this)
 				{
 					if (this.m_ConnectionPoint == null)
 					{
 						this.Init();
 					}
-					helper1 = new _DCmCaptureOcxEvents_SinkHelper();
-					int num1 = 0;
-					this.m_ConnectionPoint.Advise(helper1, out num1);
-					helper1.m_dwCookie = num1;
-					helper1.m_GetLButtonDownDelegate = value;
-					this.m_aEventSinkHelpers.Add(helper1);
+					helper = new _DCmCaptureOcxEvents_SinkHelper();
+					int cookie = 0;
+					this.m_ConnectionPoint.Advise(helper, out cookie);
+					helper.m_dwCookie = cookie;
+					helper.m_GetLButtonDownDelegate = value;
+					this.m_aEventSinkHelpers.Add(helper);
 				}
 			}
 			remove
 			{
-				int num1;
-				_DCmCaptureOcxEvents_SinkHelper helper1;
+				int count;
+				_DCmCaptureOcxEvents_SinkHelper helper;
 				lock (this)
 				{
 					if (this.m_aEventSinkHelpers != null)
 					{
-						num1 = this.m_aEventSinkHelpers.Count;
-						int num2 = 0;
-						while (num2 < num1)
+						count = this.m_aEventSinkHelpers.Count;
+						int index = 0;
+						while (index < count)
 						{
-							helper1 = (_DCmCaptureOcxEvents_SinkHelper) this.m_aEventSinkHelpers[num2];
-							if ((helper1.m_GetLButtonDownDelegate != null) && helper1.m_GetLButtonDownDelegate.Equals(value))
+							helper = (_DCmCaptureOcxEvents_SinkHelper) this.m_aEventSinkHelpers[index];
+							if ((helper.m_GetLButtonDownDelegate != null) && helper.m_GetLButtonDownDelegate.Equals(value))
 							{
-								this.m_aEventSinkHelpers.RemoveAt(num2);
-								this.m_ConnectionPoint.Unadvise(helper1.m_dwCookie);
-								if (num1 <= 1)
+								this.m_aEventSinkHelpers.RemoveAt(index);
+								this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+								if (count <= 1)
 								{
 									System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
 									this.m_ConnectionPoint = null;
@@ -258,7 +258,7 @@ namespace CmCaptureOcxLib
 								}
 								break;
 							}
-							num2++;
+							index++;
 						}
 					}
 				}
@@ -269,39 +269,39 @@ namespace CmCaptureOcxLib
 		{
 			add
 			{
-				_DCmCaptureOcxEvents_SinkHelper helper1;
+				_DCmCaptureOcxEvents_SinkHelper helper;
 				lock (this)
 				{
 					if (this.m_ConnectionPoint == null)
 					{
 						this.Init();
 					}
-					helper1 = new _DCmCaptureOcxEvents_SinkHelper();
-					int num1 = 0;
-					this.m_ConnectionPoint.Advise(helper1, out num1);
-					helper1.m_dwCookie = num1;
-					helper1.m_GetLButtonUpDelegate = value;
-					this.m_aEventSinkHelpers.Add(helper1);
+					helper = new _DCmCaptureOcxEvents_SinkHelper();
+					int cookie = 0;
+					this.m_ConnectionPoint.Advise(helper, out cookie);
+					helper.m_dwCookie = cookie;
+					helper.m_GetLButtonUpDelegate = value;
+					this.m_aEventSinkHelpers.Add(helper);
 				}
 			}
 			remove
 			{
-				int num1;
-				_DCmCaptureOcxEvents_SinkHelper helper1;
+				int count;
+				_DCmCaptureOcxEvents_SinkHelper helper;
 				lock (this)
 				{
 					if (this.m_aEventSinkHelpers != null)
 					{
-						num1 = this.m_aEventSinkHelpers.Count;
-						int num2 = 0;
-						while (num2 < num1)
+						count = this.m_aEventSinkHelpers.Count;
+						int index = 0;
+						while (index < count)
 						{
-							helper1 = (_DCmCaptureOcxEvents_SinkHelper) this.m_aEventSinkHelpers[num2];
-							if ((helper1.m_GetLButtonUpDelegate != null) && helper1.m_GetLButtonUpDelegate.Equals(value))
+							helper = (_DCmCaptureOcxEvents_SinkHelper) this.m_aEventSinkHelpers[index];
+							if ((helper.m_GetLButtonUpDelegate != null) && helper.m_GetLButtonUpDelegate.Equals(value))
 							{
-								this.m_aEventSinkHelpers.RemoveAt(num2);
-								this.m_ConnectionPoint.Unadvise(helper1.m_dwCookie);
-								if (num1 <= 1)
+								this.m_aEventSinkHelpers.RemoveAt(index);
+								this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+								if (count <= 1)
 								{
 									System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
 									this.m_ConnectionPoint = null;
@@ -309,7 +309,7 @@ namespace CmCaptureOcxLib
 								}
 								break;
 							}
-							num2++;
+							index++;
 						}
 					}
 				}
@@ -320,39 +320,39 @@ namespace CmCaptureOcxLib
 		{
 			add
 			{
-				_DCmCaptureOcxEvents_SinkHelper helper1;
+				_DCmCaptureOcxEvents_SinkHelper helper;
 				lock (this)
 				{
 					if (this.m_ConnectionPoint == null)
 					{
 						this.Init();
 					}
-					helper1 = new _DCmCaptureOcxEvents_SinkHelper();
-					int num1 = 0;
-					this.m_ConnectionPoint.Advise(helper1, out num1);
-					helper1.m_dwCookie = num1;
-					helper1.m_GetMouseMoveDelegate = value;
-					this.m_aEventSinkHelpers.Add(helper1);
+					helper = new _DCmCaptureOcxEvents_SinkHelper();
+					int cookie = 0;
+					this.m_ConnectionPoint.Advise(helper, out cookie);
+					helper.m_dwCookie = cookie;
+					helper.m_GetMouseMoveDelegate = value;
+					this.m_aEventSinkHelpers.Add(helper);
 				}
 			}
 			remove
 			{
-				int num1;
-				_DCmCaptureOcxEvents_SinkHelper helper1;
+				int count;
+				_DCmCaptureOcxEvents_SinkHelper helper;
 				lock (this)
 				{
 					if (this.m_aEventSinkHelpers != null)
 					{
-						num1 = this.m_aEventSinkHelpers.Count;
-						int num2 = 0;
-						while (num2 < num1)
+						count = this.m_aEventSinkHelpers.Count;
+						int index = 0;
+						while (index < count)
 						{
-							helper1 = (_DCmCaptureOcxEvents_SinkHelper) this.m_aEventSinkHelpers[num2];
-							if ((helper1.m_GetMouseMoveDelegate != null) && helper1.m_GetMouseMoveDelegate.Equals(value))
+							helper = (_DCmCaptureOcxEvents_SinkHelper) this.m_aEventSinkHelpers[index];
+							if ((helper.m_GetMouseMoveDelegate != null) && helper.m_GetMouseMoveDelegate.Equals(value))
 							{
-								this.m_aEventSinkHelpers.RemoveAt(num2);
-								this.m_ConnectionPoint.Unadvise(helper1.m_dwCookie);
-								if (num1 <= 1)
+								this.m_aEventSinkHelpers.RemoveAt(index);
+								this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+								if (count <= 1)
 								{
 									System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
 									this.m_ConnectionPoint = null;
@@ -360,7 +360,7 @@ namespace CmCaptureOcxLib
 								}
 								break;
 							}
-							num2++;
+							index++;
 						}
 					}
 				}
@@ -371,39 +371,39 @@ namespace CmCaptureOcxLib
 		{
 			add
 			{
-				_DCmCaptureOcxEvents_SinkHelper helper1;
+				_DCmCaptureOcxEvents_SinkHelper helper;
 				lock (this)
 				{
 					if (this.m_ConnectionPoint == null)
 					{
 						this.Init();
 					}
-					helper1 = new _DCmCaptureOcxEvents_SinkHelper();
-					int num1 = 0;
-					this.m_ConnectionPoint.Advise(helper1, out num1);
-					helper1.m_dwCookie = num1;
-					helper1.m_GetDoubleDownDelegate = value;
-					this.m_aEventSinkHelpers.Add(helper1);
+					helper = new _DCmCaptureOcxEvents_SinkHelper();
+					int cookie = 0;
+					this.m_ConnectionPoint.Advise(helper, out cookie);
+					helper.m_dwCookie = cookie;
+					helper.m_GetDoubleDownDelegate = value;
+					this.m_aEventSinkHelpers.Add(helper);
 				}
 			}
 			remove
 			{
-				int num1;
-				_DCmCaptureOcxEvents_SinkHelper helper1;
+				int count;
+				_DCmCaptureOcxEvents_SinkHelper helper;
 				lock (this)
 				{
 					if (this.m_aEventSinkHelpers != null)
 					{
-						num1 = this.m_aEventSinkHelpers.Count;
-						int num2 = 0;
-						while (num2 < num1)
+						count = this.m_aEventSinkHelpers.Count;
+						int index = 0;
+						while (index < count)
 						{
-							helper1 = (_DCmCaptureOcxEvents_SinkHelper) this.m_aEventSinkHelpers[num2];
-							if ((helper1.m_GetDoubleDownDelegate != null) && helper1.m_GetDoubleDownDelegate.Equals(value))
+							helper = (_DCmCaptureOcxEvents_SinkHelper) this.m_aEventSinkHelpers[index];
+							if ((helper.m_GetDoubleDownDelegate != null) && helper.m_GetDoubleDownDelegate.Equals(value))
 							{
-								this.m_aEventSinkHelpers.RemoveAt(num2);
-								this.m_ConnectionPoint.Unadvise(helper1.m_dwCookie);
-								if (num1 <= 1)
+								this.m_aEventSinkHelpers.RemoveAt(index);
+								this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+								if (count <= 1)
 								{
 									System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
 									this.m_ConnectionPoint = null;
@@ -411,7 +411,7 @@ namespace CmCaptureOcxLib
 								}
 								break;
 							}
-							num2++;
+							index++;
 						}
 					}
 				}
@@ -422,39 +422,39 @@ namespace CmCaptureOcxLib
 		{
 			add
 			{
-				_DCmCaptureOcxEvents_SinkHelper helper1;
+				_DCmCaptureOcxEvents_SinkHelper helper;
 				lock (this)
 				{
 					if (this.m_ConnectionPoint == null)
 					{
 						this.Init();
 					}
-					helper1 = new _DCmCaptureOcxEvents_SinkHelper();
-					int num1 = 0;
-					this.m_ConnectionPoint.Advise(helper1, out num1);
-					helper1.m_dwCookie = num1;
-					helper1.m_GetKeyDownDelegate = value;
-					this.m_aEventSinkHelpers.Add(helper1);
+					helper = new _DCmCaptureOcxEvents_SinkHelper();
+					int cookie = 0;
+					this.m_ConnectionPoint.Advise(helper, out cookie);
+					helper.m_dwCookie = cookie;
+					helper.m_GetKeyDownDelegate = value;
+					this.m_aEventSinkHelpers.Add(helper);
 				}
 			}
 			remove
 			{
-				int num1;
-				_DCmCaptureOcxEvents_SinkHelper helper1;
+				int count;
+				_DCmCaptureOcxEvents_SinkHelper helper;
 				lock (this)
 				{
 					if (this.m_aEventSinkHelpers != null)
 					{
-						num1 = this.m_aEventSinkHelpers.Count;
-						int num2 = 0;
-						while (num2 < num1)
+						count = this.m_aEventSinkHelpers.Count;
+						int index = 0;
+						while (index < count)
 						{
-							helper1 = (_DCmCaptureOcxEvents_SinkHelper) this.m_aEventSinkHelpers[num2];
-							if ((helper1.m_GetKeyDownDelegate != null) && helper1.m_GetKeyDownDelegate.Equals(value))
+							helper = (_DCmCaptureOcxEvents_SinkHelper) this.m_aEventSinkHelpers[index];
+							if ((helper.m_GetKeyDownDelegate != null) && helper.m_GetKeyDownDelegate.Equals(value))
 							{
-								this.m_aEventSinkHelpers.RemoveAt(num2);
-								this.m_ConnectionPoint.Unadvise(helper1.m_dwCookie);
-								if (num1 <= 1)
+								this.m_aEventSinkHelpers.RemoveAt(index);
+								this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+								if (count <= 1)
 								{
 									System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
 									this.m_ConnectionPoint = null;
@@ -462,7 +462,7 @@ namespace CmCaptureOcxLib
 								}
 								break;
 							}
-							num2++;
+							index++;
 						}
 					}
 				}

@@ -31,13 +31,13 @@ namespace CmCaptureOcxLib
 		{
 		}
 
-		public void GetImageFileName(string a)
+		public void GetImageFileName(string fileName)
 		{
 			// Make sure event has a delegate.
 			if (m_GetImageFileNameDelegate != null)
 			{
 				// A handler exception propagates back into the COM caller.
-				m_GetImageFileNameDelegate(a);
+				m_GetImageFileNameDelegate(fileName);
 			}
 		}
 
@@ -50,59 +50,59 @@ namespace CmCaptureOcxLib
 			}
 		}
 
-		public void GetRButtonDownPoint(int a, int b, int c)
+		public void GetRButtonDownPoint(int pX, int pY, int pZ)
 		{
 			// Make sure event has a delegate.
 			if (m_GetRButtonDownPointDelegate != null)
 			{
 				// The three ints are passed through unchanged, in the order the control sends
 				// them.
-				m_GetRButtonDownPointDelegate(a, b, c);
+				m_GetRButtonDownPointDelegate(pX, pY, pZ);
 			}
 		}
 
-		public void GetLButtonDown(int a, int b, int c)
+		public void GetLButtonDown(int pX, int pY, int pZ)
 		{
 			// Make sure event has a delegate.
 			if (m_GetLButtonDownDelegate != null)
 			{
-				m_GetLButtonDownDelegate(a, b, c);
+				m_GetLButtonDownDelegate(pX, pY, pZ);
 			}
 		}
 
-		public void GetLButtonUp(int a, int b, int c)
+		public void GetLButtonUp(int pX, int pY, int pZ)
 		{
 			// Make sure event has a delegate.
 			if (m_GetLButtonUpDelegate != null)
 			{
-				m_GetLButtonUpDelegate(a, b, c);
+				m_GetLButtonUpDelegate(pX, pY, pZ);
 			}
 		}
 
-		public void GetMouseMove(int a, int b, int c)
+		public void GetMouseMove(int pX, int pY, int pZ)
 		{
 			// Make sure event has a delegate.
 			if (m_GetMouseMoveDelegate != null)
 			{
-				m_GetMouseMoveDelegate(a, b, c);
+				m_GetMouseMoveDelegate(pX, pY, pZ);
 			}
 		}
 
-		public void GetDoubleDown(int a, int b, int c)
+		public void GetDoubleDown(int pX, int pY, int pZ)
 		{
 			// Make sure event has a delegate.
 			if (m_GetDoubleDownDelegate != null)
 			{
-				m_GetDoubleDownDelegate(a, b, c);
+				m_GetDoubleDownDelegate(pX, pY, pZ);
 			}
 		}
 
-		public void GetKeyDown(int a, int b, int c)
+		public void GetKeyDown(int nChar, int nRepCnt, int nFlags)
 		{
 			// Make sure event has a delegate.
 			if (m_GetKeyDownDelegate != null)
 			{
-				m_GetKeyDownDelegate(a, b, c);
+				m_GetKeyDownDelegate(nChar, nRepCnt, nFlags);
 			}
 		}
 	}
