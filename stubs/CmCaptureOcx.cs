@@ -477,7 +477,7 @@ namespace CmCaptureOcxLib
         public void AboutBox() => throw new NotSupportedException();
         public string HelloWorld(int __MIDL___DCmCaptureOcx0000, string __MIDL___DCmCaptureOcx0001) => throw new NotSupportedException();
         public int SetJpgQuanlity(int quaNum) => throw new NotSupportedException();
-        public int CaptureToBinary(IntPtr lpBuf, ref int width, ref int height, ref int nLzzine) => throw new NotSupportedException();
+        public int CaptureToBinary(IntPtr lpBuf, ref int width, ref int height, ref int nLine) => throw new NotSupportedException();
         public int FrozenVideo(int bFrozen) => throw new NotSupportedException();
         public int StartRunEx(int devIndex, int resWidth, int resHeight, int runMode) => throw new NotSupportedException();
         public void SetImageDPI(int ndpi) => throw new NotSupportedException();

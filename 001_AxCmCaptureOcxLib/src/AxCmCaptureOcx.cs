@@ -353,14 +353,14 @@ public class AxCmCaptureOcx : System.Windows.Forms.AxHost {
   
   /// <summary>
   /// lpBuf is a raw pointer passed through with no size check. The caller must allocate a buffer
-  /// that fits the frame. width, height and nLzzine go to the control by reference and come back as
+  /// that fits the frame. width, height and nLine go to the control by reference and come back as
   /// the control sets them.
   /// </summary>
-  public virtual int CaptureToBinary(System.IntPtr lpBuf, ref int width, ref int height, ref int nLzzine) {
+  public virtual int CaptureToBinary(System.IntPtr lpBuf, ref int width, ref int height, ref int nLine) {
     if (ocx == null) {
       throw new InvalidActiveXStateException("CaptureToBinary", ActiveXInvokeKind.MethodInvoke);
     }
-    return ocx.CaptureToBinary(lpBuf, ref width, ref height, ref nLzzine);
+    return ocx.CaptureToBinary(lpBuf, ref width, ref height, ref nLine);
   }
   
   public virtual int SetBrightness(int briNum) {

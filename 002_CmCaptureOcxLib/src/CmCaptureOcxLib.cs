@@ -142,7 +142,7 @@ namespace CmCaptureOcxLib
         [return: MarshalAs(UnmanagedType.BStr)]
         string CaptureToBase64();
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(37)]
-        int CaptureToBinary(System.IntPtr lpBuf, ref int width, ref int height, ref int nLzzine);
+        int CaptureToBinary(System.IntPtr lpBuf, ref int width, ref int height, ref int nLine);
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(38)]
         int SetBrightness(int briNum);
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(39)]
